@@ -92,15 +92,15 @@ Public Class Form1
                 'Remove Last Line
                 Dim NewFile As New FileStream(SaveFileDialog1.FileName, FileMode.Open, FileAccess.ReadWrite)
                 ' Removes bytes until the file ends in a newline, then drops that newline. Since
-                ' AppendLine always ends with CRLF, "Title\r\n" becomes "Title".
+                ' AppendLine always ends with Environment.NewLine, "Title" & NewLine becomes "Title".
                 Dim Bytes(1) As Byte
                 Do
                     NewFile.Seek(NewFile.Length - 2, SeekOrigin.Begin)
                     NewFile.Read(Bytes, 0, 2)
-                    If Encoding.Default.GetString(Bytes, 0, 2) = Environment.NewLine Then Exit Do
+                    If Encoding.Default.GetString(Bytes, 0, 2).EndsWith(Environment.NewLine) Then Exit Do
                     NewFile.SetLength(NewFile.Length - 1)
                 Loop
-                NewFile.SetLength(NewFile.Length - 2)
+                NewFile.SetLength(NewFile.Length - Environment.NewLine.Length)
                 NewFile.Close()
             End If
         End If
@@ -130,10 +130,10 @@ Public Class Form1
                 Do
                     NewFile.Seek(NewFile.Length - 2, SeekOrigin.Begin)
                     NewFile.Read(Bytes, 0, 2)
-                    If Encoding.Default.GetString(Bytes, 0, 2) = Environment.NewLine Then Exit Do
+                    If Encoding.Default.GetString(Bytes, 0, 2).EndsWith(Environment.NewLine) Then Exit Do
                     NewFile.SetLength(NewFile.Length - 1)
                 Loop
-                NewFile.SetLength(NewFile.Length - 2)
+                NewFile.SetLength(NewFile.Length - Environment.NewLine.Length)
                 NewFile.Close()
             End If
         End If
