@@ -41,6 +41,8 @@ Public Class Form1Tests
     Private Function GamesPerPage(bin As String, games As String) As Form5
         File.WriteAllBytes(bin, New Byte(&H6FFF) {})
         Main.Show()
+        ' Mono's dialog opens in the folder last used, which may be gone; the typed path is only taken from a real folder.
+        Main.SaveFileDialog1.InitialDirectory = Path.GetTempPath()
         AnswerWith(Sub(dialog) dialog.Controls.OfType(Of ComboBox).Single(Function(box) box.Text = "NEW-THEME.BIN").Text = bin)
         Main.Button2.PerformClick()
         Dim form = Application.OpenForms.OfType(Of Form5).Single()
