@@ -38,14 +38,14 @@ At this point you can close the theme manager application and with your GDEMU sd
             ' same text that was downloaded.
             Dim url = "https://readme.example/raw/themes"
 
-            Dim client As New WebClient
-            ' This call is synchronous and runs inside Load on the UI thread, so the window does
-            ' not appear until the download returns or throws.
-            Dim download = client.DownloadString(url)
-            ' Whatever the server returns is shown as-is, even an empty string; only an exception
-            ' brings the built-in text back.
-            HelpText.Text = download
-            client.Dispose()
+            Using client As New WebClient
+                ' This call is synchronous and runs inside Load on the UI thread, so the window does
+                ' not appear until the download returns or throws.
+                Dim download = client.DownloadString(url)
+                ' Whatever the server returns is shown as-is, even an empty string; only an exception
+                ' brings the built-in text back.
+                HelpText.Text = download
+            End Using
         Catch ex As Exception
             ' Any failure, such as no connection or an HTTP error status, lands here and restores
             ' the built-in steps. Keep this text in step with the copy at the top of Load so the

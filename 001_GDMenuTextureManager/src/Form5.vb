@@ -3,14 +3,18 @@ Imports System.IO
 Imports System.Math
 Public Class Form5
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ' Values above 22 are reset to 22 and nothing is written, so the user has to press Save
-        ' again.
+        ' An empty or non-numeric count writes nothing. Values above 22 are reset to 22 and nothing
+        ' is written, so the user has to press Save again.
+        If Not IsNumeric(TextBox1.Text) Then
+            MsgBox("          Enter A Number Up To 22")
+            Exit Sub
+        End If
         If TextBox1.Text > 22 Then
             MsgBox("          The Maximum Is 22")
             TextBox1.Text = 22
             Exit Sub
         End If
-        If Label1.Text <> "" AndAlso (Label1.Text <> "0" Or Label1.Text <> "00") AndAlso My.Computer.FileSystem.FileExists(Label5.Text) Then
+        If TextBox1.Text <> "" AndAlso (TextBox1.Text <> "0" AndAlso TextBox1.Text <> "00") AndAlso My.Computer.FileSystem.FileExists(Label5.Text) Then
             Try
                 If TextBox1.Text.Count = 1 Then
                     TextBox1.Text = "0" & TextBox1.Text
@@ -76,9 +80,9 @@ Public Class Form5
                 End If
                 Dim result As String = Hex(TextBox2.Text)
                 Label6.Text = result
-                If Label6.Text.Count = 3 Then
+                Do While Label6.Text.Count < 4
                     Label6.Text = "0" & Label6.Text
-                End If
+                Loop
                 Dim Pa As String = Label6.Text.Substring(0, Label6.Text.Length - 2)
                 Dim Pe As String = Label6.Text.Remove(0, 2) & Pa
                 Label6.Text = Pe
@@ -91,7 +95,7 @@ Public Class Form5
                 MsgBox("                     Saved")
                 Close()
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical)
             End Try
         End If
     End Sub
@@ -115,14 +119,14 @@ Public Class Form5
         Try
             ' Data is trimmed or zero-padded to exactly Length bytes.
             ReDim Preserve Data(0 To Length - 1) 'V, ReDim Preserve-s olyan tömböt hoz létre ami a Data változóban van tárolva, csak az új paraméter szerint
-            ' FileMode.Open needs an existing file. Any exception is swallowed, so the caller
-            ' carries on.
+            ' FileMode.Open needs an existing file. Any exception goes on to the caller, which stops
+            ' before the Saved message.
             Dim WriteF As New IO.FileStream(FileName, FileMode.Open, FileAccess.Write) 'Megnyitja a kívánt fájlt létrehozva egy FileStreamet
             WriteF.Position = StartOffset 'és írandó offsetünket a megadottra állítja
             WriteF.Write(Data, 0, Data.Length) 'ekkor az FileStreamet arra utasítjuk, hogy írjon a megadott tartományba de megállhat ahol ő akar (kezdőpozíció,maxhoszz) de direkt az egészet írjuk be( az offsetnél kezd, 0-nál végez)
             WriteF.Close() 'mindíg csukjuk be a streameket, az erőforrás gazdálkodás jegyében
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
     Function IntToString(ByVal value As Integer, ByVal baseChars As Char(), Optional newCode As Boolean = False) As String

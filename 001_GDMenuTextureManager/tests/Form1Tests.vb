@@ -37,8 +37,8 @@ Public Class Form1Tests
         Assert.StartsWith("Welcome to GDMenu Theme Manager for GDMenu v0.6", ReadMe())
     End Sub
 
-    ''' <summary>Names a theme .bin of zero bytes through the main window and opens Games Per Page on it.</summary>
-    Private Function GamesPerPage(bin As String, games As String) As Form5
+    ''' <summary>Names a theme .bin of zero bytes through the main window and opens Games Per Page on it with the given values.</summary>
+    Private Function GamesPerPage(bin As String, games As String, width As String) As Form5
         File.WriteAllBytes(bin, New Byte(&H6FFF) {})
         Main.Show()
         ' Mono's dialog opens in the folder last used, which may be gone; the typed path is only taken from a real folder.
@@ -47,16 +47,16 @@ Public Class Form1Tests
         Main.Button2.PerformClick()
         Dim form = Application.OpenForms.OfType(Of Form5).Single()
         form.TextBox1.Text = games
-        form.TextBox2.Text = "300"
-        WaitFor(Function() form.Label2.Text = Hex(games))
-        form.Button1.PerformClick()
+        form.TextBox2.Text = width
+        WaitFor(Function() games = "" OrElse form.Label2.Text = Hex(games))
         Return form
     End Function
 
     <Fact>
     Public Sub GamesPerPageWritesTheCountItsNegativeItsDoubleAndTheCursorWidth()
         Dim bin = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".bin")
-        Dim form = GamesPerPage(bin, "18")
+        Dim form = GamesPerPage(bin, "18", "300")
+        form.Button1.PerformClick()
         Dim expected = New Byte(&H6FFF) {}
         For Each offset In {&H4A6E, &H4B16, &H65D6, &H6612}
             expected(offset) = &H12
@@ -75,9 +75,37 @@ Public Class Form1Tests
     <Fact>
     Public Sub GamesPerPageAbove22WritesNothing()
         Dim bin = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".bin")
-        Dim form = GamesPerPage(bin, "23")
+        Dim form = GamesPerPage(bin, "23", "300")
+        form.Button1.PerformClick()
         Assert.Equal("The Maximum Is 22", Messages.Last())
         Assert.Equal("22", form.TextBox1.Text)
         Assert.Equal(New Byte(&H6FFF) {}, File.ReadAllBytes(bin))
+    End Sub
+
+    <Fact>
+    Public Sub GamesPerPageWithAnEmptyCountSaysSoAndWritesNothing()
+        Dim bin = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".bin")
+        Dim form = GamesPerPage(bin, "", "300")
+        form.Button1.PerformClick()
+        Assert.Equal("Enter A Number Up To 22", Messages.Last())
+        Assert.Equal(New Byte(&H6FFF) {}, File.ReadAllBytes(bin))
+    End Sub
+
+    <Fact>
+    Public Sub GamesPerPageWritesACursorWidthBelow256LowByteFirst()
+        Dim bin = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".bin")
+        GamesPerPage(bin, "18", "100").Button1.PerformClick()
+        Assert.Equal({&H64, 0}, File.ReadAllBytes(bin).Skip(&H4D6A).Take(2).Select(Function(b) CInt(b)))
+    End Sub
+
+    <Fact>
+    Public Sub GamesPerPageOnAFileThatCannotBeOpenedDoesNotSaySaved()
+        Dim bin = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName() & ".bin")
+        Dim form = GamesPerPage(bin, "18", "300")
+        Using New FileStream(bin, FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            form.Button1.PerformClick()
+        End Using
+        Assert.DoesNotContain("Saved", Messages)
+        Assert.False(form.IsDisposed)
     End Sub
 End Class

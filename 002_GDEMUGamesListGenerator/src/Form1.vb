@@ -28,8 +28,8 @@ Public Class Form1
                 Exit Sub
             End If
 
-            ' The first missing folder or name.txt ends the scan silently. Titles already added
-            ' stay in the list.
+            ' The first missing folder ends the scan silently. A folder whose name.txt is missing,
+            ' empty or unreadable is named in a message and skipped, and the scan goes on.
             Try
                 'Games
                 Dim CreateTorrent_Counter As Integer = 2
@@ -40,9 +40,13 @@ Public Class Form1
                     Dim Folder As String = String.Format("{0:0#}", CreateTorrent_Counter)
                     Dim path As String = YourPath_strPath & Folder & "\name.txt"
                     ' Only the first line of name.txt is used as the title.
-                    Dim allline As String = File.ReadAllLines(path)(0)
+                    Try
+                        Dim allline As String = File.ReadAllLines(path)(0)
 
-                    ListBox1.Items.Add(allline)
+                        ListBox1.Items.Add(allline)
+                    Catch ex As Exception When Directory.Exists(YourPath_strPath & Folder)
+                        MsgBox("Cannot Read name.txt In Folder " & Folder & "!", MsgBoxStyle.Exclamation)
+                    End Try
 
                     CreateTorrent_Counter = CreateTorrent_Counter + 1
                 Loop While (CreateTorrent_Counter <= FolderCount)

@@ -4,11 +4,12 @@ Public Class Form1Tests
     Private ReadOnly Card As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
     Private ReadOnly ProgramFolder As String = Path.GetDirectoryName(GetType(Form1).Assembly.Location)
 
-    ''' <summary>Opens the window and picks the card, with one numbered folder for each title.</summary>
+    ''' <summary>Opens the window and picks the card, with one numbered folder for each title; Nothing leaves the folder without name.txt.</summary>
     Private Function SelectCard(withIni As Boolean, ParamArray titles As String()) As Form1
         If withIni Then File.WriteAllText(Path.Combine(Card, "GDEMU.ini"), "")
         For i = 0 To titles.Length - 1
-            File.WriteAllText(Path.Combine(Directory.CreateDirectory(Path.Combine(Card, (i + 1).ToString("00"))).FullName, "name.txt"), titles(i) & vbLf & "second line")
+            Dim folder = Directory.CreateDirectory(Path.Combine(Card, (i + 1).ToString("00"))).FullName
+            If titles(i) IsNot Nothing Then File.WriteAllText(Path.Combine(folder, "name.txt"), titles(i) & vbLf & "second line")
         Next
         Dim form As New Form1
         form.Show()
@@ -48,6 +49,13 @@ Public Class Form1Tests
         Assert.Equal({"Game A", "Game B", "Game A"}, form.ListBox1.Items.Cast(Of String))
         Assert.Equal("You Currently Have 3 Discs", form.Label2.Text)
         Assert.True(form.Button2.Enabled AndAlso form.Button4.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub SelectSdNamesAFolderWithoutATitleAndListsTheRest()
+        Dim form = SelectCard(True, "GDMENU", "Game A", Nothing, "Game B")
+        Assert.Equal({"Cannot Read name.txt In Folder 03!"}, Messages)
+        Assert.Equal({"Game A", "Game B"}, form.ListBox1.Items.Cast(Of String))
     End Sub
 
     <Fact>
