@@ -14,13 +14,13 @@ Public Class Form1
         ' A fresh scan lists every disc, so the disc wording comes back.
         pressed = 0
         If FolderBrowserDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-            Dim YourPath_strPath As String = FolderBrowserDialog1.SelectedPath & "\"
+            Dim SdPath As String = FolderBrowserDialog1.SelectedPath & "\"
 
-            Label1.Text = YourPath_strPath
+            Label1.Text = SdPath
             ListBox1.Items.Clear()
 
             'File - FolderCount
-            Dim FolderCount As Integer = My.Computer.FileSystem.GetDirectories(YourPath_strPath).Count
+            Dim FolderCount As Integer = My.Computer.FileSystem.GetDirectories(SdPath).Count
 
             'File - GDEMU.ini
             If Not File.Exists(Label1.Text & "GDEMU.ini") Then
@@ -32,25 +32,25 @@ Public Class Form1
             ' empty or unreadable is named in a message and skipped, and the scan goes on.
             Try
                 'Games
-                Dim CreateTorrent_Counter As Integer = 2
+                Dim FolderNumber As Integer = 2
                 Do
                     ' "{0:0#}" pads to two digits, so 2 gives "02" and 10 gives "10". The scan
                     ' starts at folder 02 and stops at the subfolder count, so 5 subfolders reads
                     ' 02 to 05.
-                    Dim Folder As String = String.Format("{0:0#}", CreateTorrent_Counter)
-                    Dim path As String = YourPath_strPath & Folder & "\name.txt"
+                    Dim Folder As String = String.Format("{0:0#}", FolderNumber)
+                    Dim path As String = SdPath & Folder & "\name.txt"
                     ' Only the first line of name.txt is used as the title.
                     Try
-                        Dim allline As String = File.ReadAllLines(path)(0)
+                        Dim Title As String = File.ReadAllLines(path)(0)
 
-                        ListBox1.Items.Add(allline)
-                    Catch ex As Exception When Directory.Exists(YourPath_strPath & Folder)
+                        ListBox1.Items.Add(Title)
+                    Catch ex As Exception When Directory.Exists(SdPath & Folder)
                         MsgBox("Cannot Read name.txt In Folder " & Folder & "!", MsgBoxStyle.Exclamation)
                     End Try
 
-                    CreateTorrent_Counter = CreateTorrent_Counter + 1
-                Loop While (CreateTorrent_Counter <= FolderCount)
-                CreateTorrent_Counter = 2
+                    FolderNumber = FolderNumber + 1
+                Loop While (FolderNumber <= FolderCount)
+                FolderNumber = 2
 
             Catch ex As Exception
 
