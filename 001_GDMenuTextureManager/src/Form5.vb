@@ -44,31 +44,18 @@ Public Class Form5
                 ' to one. Each write is a single byte.
                 StartOffset = &H4A6E
                 Length = 1
-                Dim hexstr As String
-                Dim hexstr2 As String
-                Dim hexstr3 As String
-                hexstr = Label2.Text
-                hexstr2 = Label3.Text
-                hexstr3 = Label4.Text
-                Dim dataArray() As Byte = Hex_To_Bytes(hexstr)
+                Dim dataArray() As Byte = Hex_To_Bytes(Label2.Text)
 
                 EditFile(File, StartOffset, Length, dataArray)
-                Dim StartOffset0 As Long = &H4B16
-                EditFile(File, StartOffset0, Length, dataArray)
-                Dim StartOffset5 As Long = &H65D6
-                EditFile(File, StartOffset5, Length, dataArray)
-                Dim StartOffset6 As Long = &H6612
-                EditFile(File, StartOffset6, Length, dataArray)
-                Dim dataArray2() As Byte = Hex_To_Bytes(hexstr2)
-                Dim StartOffset1 As Long = &H4A7C
-                EditFile(File, StartOffset1, Length, dataArray2)
-                Dim StartOffset7 As Long = &H65CC
-                EditFile(File, StartOffset7, Length, dataArray2)
-                Dim StartOffset8 As Long = &H6606
-                EditFile(File, StartOffset8, Length, dataArray2)
-                Dim dataArray3() As Byte = Hex_To_Bytes(hexstr3)
-                Dim StartOffset2 As Long = &H65DE
-                EditFile(File, StartOffset2, Length, dataArray3)
+                EditFile(File, &H4B16, Length, dataArray)
+                EditFile(File, &H65D6, Length, dataArray)
+                EditFile(File, &H6612, Length, dataArray)
+                Dim dataArray2() As Byte = Hex_To_Bytes(Label3.Text)
+                EditFile(File, &H4A7C, Length, dataArray2)
+                EditFile(File, &H65CC, Length, dataArray2)
+                EditFile(File, &H6606, Length, dataArray2)
+                Dim dataArray3() As Byte = Hex_To_Bytes(Label4.Text)
+                EditFile(File, &H65DE, Length, dataArray3)
                 ' Width is padded to three digits, turned into hex, padded to four digits and then
                 ' byte-swapped to low byte first. For 404 this gives "194", then "0194", then
                 ' "9401", and the bytes 94 01 are written at &H4D6A.
@@ -78,20 +65,14 @@ Public Class Form5
                 If TextBox2.Text.Count = 2 Then
                     TextBox2.Text = "0" & TextBox2.Text
                 End If
-                Dim result As String = Hex(TextBox2.Text)
-                Label6.Text = result
+                Label6.Text = Hex(TextBox2.Text)
                 Do While Label6.Text.Count < 4
                     Label6.Text = "0" & Label6.Text
                 Loop
-                Dim Pa As String = Label6.Text.Substring(0, Label6.Text.Length - 2)
-                Dim Pe As String = Label6.Text.Remove(0, 2) & Pa
-                Label6.Text = Pe
-                Dim hexstr4 As String
-                hexstr4 = Label6.Text
-                Dim dataArray4() As Byte = Hex_To_Bytes(hexstr4)
-                Dim StartOffset18 As Long = &H4D6A
-                Dim Length14 As Long = 2
-                EditFile(File, StartOffset18, Length14, dataArray4)
+                Dim HighByte As String = Label6.Text.Substring(0, Label6.Text.Length - 2)
+                Label6.Text = Label6.Text.Remove(0, 2) & HighByte
+                Dim dataArray4() As Byte = Hex_To_Bytes(Label6.Text)
+                EditFile(File, &H4D6A, 2, dataArray4)
                 MsgBox("                     Saved")
                 Close()
             Catch ex As Exception
@@ -104,13 +85,12 @@ Public Class Form5
     ''' EditFile cuts it back to Length. A trailing odd character is ignored.
     ''' </summary>
     Private Function Hex_To_Bytes(ByVal strinput As String) As Byte()
-        Dim Temp As Integer = 0
+        Dim Position As Integer = 0
         Dim S As Integer = 0
         Dim Arr(0 To (strinput.Length / 2)) As Byte
-        Do While strinput.Length > Temp + 1
-            Dim buffer As Long = ToInt32(strinput.Substring(Temp, 2), 16)
-            Arr(S) = ToByte(buffer)
-            Temp = Temp + 2
+        Do While strinput.Length > Position + 1
+            Arr(S) = ToByte(strinput.Substring(Position, 2), 16)
+            Position = Position + 2
             S = S + 1
         Loop
         Return Arr
