@@ -14,7 +14,7 @@ Public Class Form5
             TextBox1.Text = 22
             Exit Sub
         End If
-        If TextBox1.Text <> "" AndAlso (TextBox1.Text <> "0" AndAlso TextBox1.Text <> "00") AndAlso My.Computer.FileSystem.FileExists(Label5.Text) Then
+        If TextBox1.Text <> "0" AndAlso TextBox1.Text <> "00" AndAlso My.Computer.FileSystem.FileExists(Label5.Text) Then
             Try
                 If TextBox1.Text.Count = 1 Then
                     TextBox1.Text = "0" & TextBox1.Text
@@ -96,18 +96,14 @@ Public Class Form5
         Return Arr
     End Function
     Public Sub EditFile(ByVal FileName As String, ByVal StartOffset As Long, ByVal Length As Long, ByVal Data() As Byte)
-        Try
-            ' Data is trimmed or zero-padded to exactly Length bytes.
-            ReDim Preserve Data(0 To Length - 1) 'V, ReDim Preserve-s olyan tömböt hoz létre ami a Data változóban van tárolva, csak az új paraméter szerint
-            ' FileMode.Open needs an existing file. Any exception goes on to the caller, which stops
-            ' before the Saved message.
-            Dim WriteF As New IO.FileStream(FileName, FileMode.Open, FileAccess.Write) 'Megnyitja a kívánt fájlt létrehozva egy FileStreamet
-            WriteF.Position = StartOffset 'és írandó offsetünket a megadottra állítja
-            WriteF.Write(Data, 0, Data.Length) 'ekkor az FileStreamet arra utasítjuk, hogy írjon a megadott tartományba de megállhat ahol ő akar (kezdőpozíció,maxhoszz) de direkt az egészet írjuk be( az offsetnél kezd, 0-nál végez)
-            WriteF.Close() 'mindíg csukjuk be a streameket, az erőforrás gazdálkodás jegyében
-        Catch ex As Exception
-            Throw
-        End Try
+        ' Data is trimmed or zero-padded to exactly Length bytes.
+        ReDim Preserve Data(0 To Length - 1) 'V, ReDim Preserve-s olyan tömböt hoz létre ami a Data változóban van tárolva, csak az új paraméter szerint
+        ' FileMode.Open needs an existing file. Any exception goes on to the caller, which stops
+        ' before the Saved message.
+        Dim WriteF As New IO.FileStream(FileName, FileMode.Open, FileAccess.Write) 'Megnyitja a kívánt fájlt létrehozva egy FileStreamet
+        WriteF.Position = StartOffset 'és írandó offsetünket a megadottra állítja
+        WriteF.Write(Data, 0, Data.Length) 'ekkor az FileStreamet arra utasítjuk, hogy írjon a megadott tartományba de megállhat ahol ő akar (kezdőpozíció,maxhoszz) de direkt az egészet írjuk be( az offsetnél kezd, 0-nál végez)
+        WriteF.Close() 'mindíg csukjuk be a streameket, az erőforrás gazdálkodás jegyében
     End Sub
     Function IntToString(ByVal value As Integer, ByVal baseChars As Char(), Optional newCode As Boolean = False) As String
         Dim result = String.Empty
